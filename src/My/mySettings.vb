@@ -55,4 +55,14 @@ Namespace My
             End Get
         End Property
     End Class
+
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()> _
+    Friend Module MySettingsProperty
+
+        Friend ReadOnly Property Settings() As Global.VProDiagnostic.My.MySettings
+            Get
+                Return Global.VProDiagnostic.My.MySettings.Default
+            End Get
+        End Property
+    End Module
 End Namespace
