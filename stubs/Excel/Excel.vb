@@ -1,11 +1,10 @@
 ' Stand-in for Excel and its interop assembly Microsoft.Office.Interop.Excel: no registry serves
 ' that assembly and Excel does not run here. It holds only the members that the program calls; a
 ' workbook keeps the cell values of its active sheet in memory.
-Imports System.Runtime.InteropServices
 
 Namespace Microsoft.Office.Interop.Excel
 
-    <ProgId("Excel.Application")>
+    <System.Runtime.InteropServices.ProgId("Excel.Application")>
     Public Class Application
         Public Property Visible As Boolean
         Public ReadOnly Property ActiveWorkbook As New Workbook
