@@ -31,10 +31,10 @@ Public Class JobTests
     End Sub
 
     ''' <summary>
-    ''' Clicks a button of the shown dialog. A timer on this thread reads and closes each message
+    ''' Runs a click with the dialog shown. A timer on this thread reads and closes each message
     ''' box that the click shows, and types the answer into each input box, noted by its prompt.
     ''' </summary>
-    Private Function Shown(ByVal button As Button, Optional ByVal answer As String = "") As List(Of String)
+    Private Function Shown(ByVal click As Action, Optional ByVal answer As String = "") As List(Of String)
         Dim seen As New List(Of String)
         Dim closed As New HashSet(Of Form)
         Using t As New Timer With {.Interval = 50}
@@ -53,7 +53,7 @@ Public Class JobTests
                                End Sub
             t.Start()
             Dialog.Show()
-            button.PerformClick()
+            click()
         End Using
         Return seen
     End Function
@@ -84,33 +84,33 @@ Public Class JobTests
     <Fact>
     Public Sub SetWritesDiffPresGreaterOrThreeWhenEmptyAndReadShowsIt()
         Dialog.TextBox1.Text = "12"
-        Assert.Empty(Shown(Dialog.btnSet))
+        Assert.Empty(Shown(AddressOf Dialog.btnSet.PerformClick))
         Assert.Equal("12", Registry.GetValue(MyKey, "DiffPresGreater", Nothing))
-        Assert.Equal({"12"}, Shown(Dialog.btnRead))
+        Assert.Equal({"12"}, Shown(AddressOf Dialog.btnRead.PerformClick))
         Dialog.TextBox1.Text = ""
-        Shown(Dialog.btnSet)
-        Assert.Equal({"3"}, Shown(Dialog.btnRead))
+        Shown(AddressOf Dialog.btnSet.PerformClick)
+        Assert.Equal({"3"}, Shown(AddressOf Dialog.btnRead.PerformClick))
     End Sub
 
     <Fact>
     Public Sub Set2WritesDiffPresLessAndRead2ShowsItOr39WhenAbsent()
         Registry.CurrentUser.CreateSubKey("VPro\Diagnostic").DeleteValue("DiffPresLess", False)
-        Assert.Equal({"39"}, Shown(Dialog.btnRead2))
+        Assert.Equal({"39"}, Shown(AddressOf Dialog.btnRead2.PerformClick))
         Dialog.TextBox1.Text = "7"
-        Assert.Empty(Shown(Dialog.btnSet2))
+        Assert.Empty(Shown(AddressOf Dialog.btnSet2.PerformClick))
         Assert.Equal("7", Registry.GetValue(MyKey, "DiffPresLess", Nothing))
-        Assert.Equal({"7"}, Shown(Dialog.btnRead2))
+        Assert.Equal({"7"}, Shown(AddressOf Dialog.btnRead2.PerformClick))
     End Sub
 
     <Fact>
     Public Sub Temp1ShowsFreddyThenTheFirstSixCharactersOfTheAnswer()
-        Assert.Equal({"Freddy x", "Freddy", "Enter a string", "abcdefgh", "abcdef"}, Shown(Dialog.btnTemp1, "abcdefgh"))
-        Assert.Equal({"Freddy x", "Freddy", "Enter a string", "", "freddy"}, Shown(Dialog.btnTemp1, ""))
+        Assert.Equal({"Freddy x", "Freddy", "Enter a string", "abcdefgh", "abcdef"}, Shown(AddressOf Dialog.btnTemp1.PerformClick, "abcdefgh"))
+        Assert.Equal({"Freddy x", "Freddy", "Enter a string", "", "freddy"}, Shown(AddressOf Dialog.btnTemp1.PerformClick, ""))
     End Sub
 
     <Fact>
     Public Sub ReadCellShowsTheWorkbookAndSheetAndWritesFredToA1AndB2()
-        Assert.Equal({"Book1", "Sheet1"}, Shown(Dialog.btnReadCell))
+        Assert.Equal({"Book1", "Sheet1"}, Shown(AddressOf Dialog.btnReadCell.PerformClick))
         Dim sheet As Microsoft.Office.Interop.Excel.Worksheet = RunningExcel().ActiveWorkbook.ActiveSheet
         Assert.Equal("Fred", sheet.Cells(1, 1))
         Assert.Equal("Fred", sheet.Cells(2, 2))
@@ -118,7 +118,9 @@ Public Class JobTests
 
     <Fact>
     Public Sub ChangeWindowReturnsTheActiveWorkbooksName()
-        Assert.Equal(RunningExcel().ActiveWorkbook.Name, New MyTools().ChangeWindow())
+        Dim name As String = Nothing
+        Assert.Empty(Shown(Sub() name = New MyTools().ChangeWindow()))
+        Assert.Equal(RunningExcel().ActiveWorkbook.Name, name)
     End Sub
 
     <Fact>
