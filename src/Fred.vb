@@ -9,7 +9,7 @@ Public Class Fred
     Public Property MyVal() As VariantType
 
         Get
-            Return CType(MyS.Cells(1, 1), Integer)
+            Return CType(MyS.Cells(1, 1).Value, Integer)
         End Get
         Set(ByVal Value As VariantType)
             MyS.Cells(1, 1) = Value

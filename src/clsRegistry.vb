@@ -17,7 +17,7 @@ Public Class clsRegistry
             Return PropVal
         End Get
         Set(ByVal Value As String)
-            My.Computer.Registry.CurrentUser.CreateSubKey("VPro\Diagnostic")
+            My.Computer.Registry.CurrentUser.CreateSubKey("VPro\Diagnostic").Close()
             My.Computer.Registry.SetValue(MyKey, "DiffPresGreater", Value)
             PropVal = Value
 
@@ -31,7 +31,7 @@ Public Class clsRegistry
             Return PropVal
         End Get
         Set(ByVal Value As String)
-            My.Computer.Registry.CurrentUser.CreateSubKey("VPro\Diagnostic")
+            My.Computer.Registry.CurrentUser.CreateSubKey("VPro\Diagnostic").Close()
             My.Computer.Registry.SetValue(MyKey, "DiffPresLess", Value)
             PropVal = Value
 

@@ -112,8 +112,8 @@ Public Class JobTests
     Public Sub ReadCellShowsTheWorkbookAndSheetAndWritesFredToA1AndB2()
         Assert.Equal({"Book1", "Sheet1"}, Shown(AddressOf Dialog.btnReadCell.PerformClick))
         Dim sheet As Microsoft.Office.Interop.Excel.Worksheet = RunningExcel().ActiveWorkbook.ActiveSheet
-        Assert.Equal("Fred", sheet.Cells(1, 1))
-        Assert.Equal("Fred", sheet.Cells(2, 2))
+        Assert.Equal("Fred", sheet.Cells(1, 1).Value)
+        Assert.Equal("Fred", sheet.Cells(2, 2).Value)
     End Sub
 
     <Fact>

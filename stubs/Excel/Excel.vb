@@ -21,19 +21,43 @@ Namespace Microsoft.Office.Interop.Excel
     End Class
 
     ''' <summary>
-    ''' The cells of a sheet: Cells(row, column) reads or writes the value of one cell.
+    ''' The cells of a sheet, or one of them: Cells(row, column) hands out one cell as a Range and
+    ''' writes a value to it; Value reads or writes the cell's value.
     ''' </summary>
     Public Class Range
-        Private ReadOnly Values As New Dictionary(Of Tuple(Of Integer, Integer), Object)
+        Private ReadOnly Values As Dictionary(Of Tuple(Of Integer, Integer), Object)
+        Private ReadOnly Cell As Tuple(Of Integer, Integer)
+
+        Public Sub New()
+            Values = New Dictionary(Of Tuple(Of Integer, Integer), Object)
+        End Sub
+
+        Private Sub New(ByVal Values As Dictionary(Of Tuple(Of Integer, Integer), Object), ByVal Cell As Tuple(Of Integer, Integer))
+            Me.Values = Values
+            Me.Cell = Cell
+        End Sub
 
         Default Public Property Item(ByVal RowIndex As Integer, ByVal ColumnIndex As Integer) As Object
             Get
+                Return New Range(Values, Tuple.Create(RowIndex, ColumnIndex))
+            End Get
+            Set(ByVal value As Object)
+                CType(Item(RowIndex, ColumnIndex), Range).Value = value
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' A Range written as a value gives its own value, as Excel takes a range's default value.
+        ''' </summary>
+        Public Property Value As Object
+            Get
                 Dim v As Object = Nothing
-                Values.TryGetValue(Tuple.Create(RowIndex, ColumnIndex), v)
+                Values.TryGetValue(Cell, v)
                 Return v
             End Get
             Set(ByVal value As Object)
-                Values(Tuple.Create(RowIndex, ColumnIndex)) = value
+                If TypeOf value Is Range Then value = CType(value, Range).Value
+                Values(Cell) = value
             End Set
         End Property
     End Class
