@@ -11,7 +11,7 @@ Public Class clsRegistry
     ''' <summary>
     ''' Returns Nothing when DiffPresGreater is absent, with no default.
     ''' </summary>
-    Public Property prop1() As String
+    Public Property DiffPresGreater() As String
         Get
             PropVal = My.Computer.Registry.GetValue(MyKey, "DiffPresGreater", Nothing)
             Return PropVal
@@ -24,7 +24,7 @@ Public Class clsRegistry
         End Set
     End Property
 
-    Public Property prop2() As String
+    Public Property DiffPresLess() As String
         Get
             ' An absent DiffPresLess yields the default 39.
             PropVal = My.Computer.Registry.GetValue(MyKey, "DiffPresLess", 39)

@@ -21,8 +21,8 @@ Public Class frmDiagnosticRules
     End Sub
 
     ''' <summary>
-    ''' Writes prop1 on a new clsRegistry. An empty text box never reaches prop1; "3" is written in
-    ''' its place.
+    ''' Writes DiffPresGreater on a new clsRegistry. An empty text box never reaches
+    ''' DiffPresGreater; "3" is written in its place.
     ''' </summary>
     Private Sub btnSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSet.Click
         Dim v As String
@@ -31,16 +31,16 @@ Public Class frmDiagnosticRules
         v = ""
         v = TextBox1.Text
         If v <> "" Then
-            clsR.prop1 = v
+            clsR.DiffPresGreater = v
         Else
-            clsR.prop1 = "3"
+            clsR.DiffPresGreater = "3"
         End If
 
         clsR = Nothing
 
     End Sub
     ''' <summary>
-    ''' Same as btnSet, but for prop2. An empty text box again stores "3".
+    ''' Same as btnSet, but for DiffPresLess. An empty text box again stores "3".
     ''' </summary>
     Private Sub btnSet2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSet2.Click
         Dim v As String
@@ -49,9 +49,9 @@ Public Class frmDiagnosticRules
         v = ""
         v = TextBox1.Text
         If v <> "" Then
-            clsR.prop2 = v
+            clsR.DiffPresLess = v
         Else
-            clsR.prop2 = "3"
+            clsR.DiffPresLess = "3"
         End If
 
         clsR = Nothing
@@ -61,7 +61,7 @@ Public Class frmDiagnosticRules
         Dim clsR As clsRegistry
         clsR = New clsRegistry
         v = ""
-        v = clsR.prop1
+        v = clsR.DiffPresGreater
         MsgBox(v)
         clsR = Nothing
 
@@ -71,7 +71,7 @@ Public Class frmDiagnosticRules
         Dim clsR As clsRegistry
         clsR = New clsRegistry
         v = ""
-        v = clsR.prop2
+        v = clsR.DiffPresLess
         MsgBox(v)
         clsR = Nothing
     End Sub
