@@ -9,25 +9,19 @@ Friend Class MyTools
     ''' fails.
     ''' </summary>
     Public Function ChangeWindow() As String
-        Dim i As Integer
-        Dim v As String
-        Dim va As String
         Dim xlApp As Excel.Application
         Dim wb As Excel.Workbook
         Dim sRet As String
 
         Try
             xlApp = GetObject(, "Excel.Application")
-            i = 1
-            v = ""
-            va = ""
             If Err.Number = 0 Then
             Else
                 MsgBox("not running")
             End If
             xlApp.Visible = True
             wb = xlApp.ActiveWorkbook
-            sRet = wb.Name.ToString()
+            sRet = wb.Name
         Catch ex As Exception
             sRet = "err"
             MsgBox(Err.Description)
@@ -49,11 +43,8 @@ Friend Class MyTools
             If MyVal = "" Then
                 MyVal = "freddy flintstone"
             End If
-            Dim v As String
-            v = MyVal
             ' Left returns the whole string when it is shorter than six characters.
-            v = Left(v, 6)
-            Return v
+            Return Left(MyVal, 6)
         End Get
         Set(ByVal value As String)
             MyVal = value

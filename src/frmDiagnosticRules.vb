@@ -28,7 +28,6 @@ Public Class frmDiagnosticRules
         Dim v As String
         Dim clsR As clsRegistry
         clsR = New clsRegistry
-        v = ""
         v = TextBox1.Text
         If v <> "" Then
             clsR.DiffPresGreater = v
@@ -46,7 +45,6 @@ Public Class frmDiagnosticRules
         Dim v As String
         Dim clsR As clsRegistry
         clsR = New clsRegistry
-        v = ""
         v = TextBox1.Text
         If v <> "" Then
             clsR.DiffPresLess = v
@@ -60,7 +58,6 @@ Public Class frmDiagnosticRules
         Dim v As String
         Dim clsR As clsRegistry
         clsR = New clsRegistry
-        v = ""
         v = clsR.DiffPresGreater
         MsgBox(v)
         clsR = Nothing
@@ -70,14 +67,12 @@ Public Class frmDiagnosticRules
         Dim v As String
         Dim clsR As clsRegistry
         clsR = New clsRegistry
-        v = ""
         v = clsR.DiffPresLess
         MsgBox(v)
         clsR = Nothing
     End Sub
 
     Private Sub btnReadCell_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReadCell.Click
-        Dim i As Integer
         Dim v As String
         Dim va As String
         Dim xlApp As Excel.Application
@@ -88,9 +83,7 @@ Public Class frmDiagnosticRules
             ' With no path, GetObject attaches to an Excel instance that is already running. If
             ' none is running it raises an error, which lands in the Catch below.
             xlApp = GetObject(, "Excel.Application")
-            i = 1
             v = ""
-            va = ""
             va = "Fred"
             If Err.Number = 0 Then
             Else
@@ -100,9 +93,9 @@ Public Class frmDiagnosticRules
             ' ActiveWorkbook is Nothing when no workbook is open. The Name call then throws and
             ' the Catch reports it.
             wb = xlApp.ActiveWorkbook
-            MsgBox(wb.Name.ToString())
+            MsgBox(wb.Name)
             ws = wb.ActiveSheet
-            MsgBox(ws.Name.ToString())
+            MsgBox(ws.Name)
             ' Cells(1, 1) is A1 on the active sheet.
             ws.Cells(1, 1) = va
             ' This must run after the A1 write. B2 takes A1's current value through the range's
@@ -110,7 +103,7 @@ Public Class frmDiagnosticRules
             ws.Cells(2, 2) = ws.Cells(1, 1)
 
             If v <> "" Then
-                MsgBox(v.ToString)
+                MsgBox(v)
             End If
         Catch ex As Exception
             ' Inside the Catch, Err holds the caught exception, so its description is what the
@@ -130,7 +123,6 @@ Public Class frmDiagnosticRules
         Dim tms As MyTools
         Dim x As String
         tms = New MyTools()
-        x = ""
         MsgBox(tms.Test)
         x = InputBox("Enter a string", "Test")
         tms.Test = x
